@@ -182,8 +182,9 @@ Module DIRTmodule
             Using fonts As New System.Drawing.Text.PrivateFontCollection
                 fonts.AddMemoryFont(fontPtr, fontData.Length)
                 ' Each call uses a new collection holding only this data, so Last() is this font's
-                ' family.
-                resultFont = New Font(fonts.Families.Last(), sizeInPoints, style, GraphicsUnit.Point)
+                ' family. The Font is made from the family's name, which AddFontMemResourceEx
+                ' registered above, so it outlives this collection.
+                resultFont = New Font(fonts.Families.Last().Name, sizeInPoints, style, GraphicsUnit.Point)
             End Using
         Finally
             ' fontPtr starts as IntPtr.Zero, so this frees memory only when the allocation
