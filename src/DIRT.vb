@@ -900,7 +900,11 @@ Handles MenuItemMetric.Click
             labelMeasurementSystem.Text = "meters."
         End If
 
-        subDisplayDistances(CDec(textboxSpeed.Text), CDec(textboxTotalTime.Text))
+        If int32CurrentMode = int32constModeReactionTime Then
+            subDisplayDistances(CDec(textboxSpeed.Text), CDec(textboxTotalTime.Text))
+        Else
+            subDisplayDistances(CDec(textboxSpeed.Text), decimalPerceptionTime)
+        End If
 
     End Sub
     Private Sub subDisplayDistances(speed As Decimal, totaltime As Decimal)
@@ -921,7 +925,11 @@ Handles MenuItemMetric.Click
         Dim DecTotaltime As Decimal
 
         DecSpeed = CDec(textboxSpeed.Text)
-        DecTotaltime = CDec(textboxTotalTime.Text)
+        If int32CurrentMode = int32constModeReactionTime Then
+            DecTotaltime = CDec(textboxTotalTime.Text)
+        Else
+            DecTotaltime = decimalPerceptionTime
+        End If
         subDisplayDistances(DecSpeed, DecTotaltime)
 
     End Sub
