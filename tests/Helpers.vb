@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ' DIRT keeps its state in DIRTmodule, so the tests run one at a time.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 

@@ -1,5 +1,3 @@
-Imports System.Net
-
 ' Help > Check for Updates against the vendor web site stand-in, stubs/vendor/server.py.
 Public Class VendorTests
     Implements IDisposable
