@@ -1014,7 +1014,7 @@ Handles MenuItemMetric.Click
             DGV.Rows(rowIndex).Cells(6).Value = arrayAVG(0, 3).ToString("0.000", CultureInfo.InvariantCulture)
 
 
-            textboxFocus.Focus()
+            labelTitle.Focus()
             subTimesNotRecordedOff()
             subClearColumn1()
             subClearRunTimes()
