@@ -415,7 +415,7 @@ Handles ExitToolStripMenuItem.Click
 
             If My.Computer.Clock.TickCount - StartTime > 9999 Then
                 DIRTstopWatch.Stop()
-                decimalReactionTime = CDec(9.999)
+                decimalPerceptionTime = CDec(9.999)
 
                 subTimesNotRecordedOn()
 
@@ -462,7 +462,7 @@ Handles ExitToolStripMenuItem.Click
             arrayAVG(2, 2) = arrayAVG(1, 2)
             arrayAVG(2, 3) = arrayAVG(1, 3)
 
-            arrayAVG(1, 1) = CDec(textboxPerceptionTime.Text)
+            arrayAVG(1, 1) = Decimal.Parse(textboxPerceptionTime.Text, CultureInfo.InvariantCulture)
 
 
             If Not booleanCrash Then
@@ -547,7 +547,7 @@ Handles ExitToolStripMenuItem.Click
 
             If My.Computer.Clock.TickCount - StartTime > 9999 Then
                 DIRTstopWatch.Stop()
-                decimalReactionTime = CDec(9.999)
+                decimalPerceptionTime = CDec(9.999)
 
                 subTimesNotRecordedOn()
 
@@ -606,9 +606,9 @@ Handles ExitToolStripMenuItem.Click
             arrayAVG(2, 2) = arrayAVG(1, 2)
             arrayAVG(2, 3) = arrayAVG(1, 3)
 
-            arrayAVG(1, 1) = CDec(textboxPerceptionTime.Text)
-            arrayAVG(1, 2) = CDec(textboxReactionTime.Text)
-            arrayAVG(1, 3) = CDec(textboxTotalTime.Text)
+            arrayAVG(1, 1) = Decimal.Parse(textboxPerceptionTime.Text, CultureInfo.InvariantCulture)
+            arrayAVG(1, 2) = Decimal.Parse(textboxReactionTime.Text, CultureInfo.InvariantCulture)
+            arrayAVG(1, 3) = Decimal.Parse(textboxTotalTime.Text, CultureInfo.InvariantCulture)
 
 
             If Not booleanCrash Then
@@ -901,7 +901,7 @@ Handles MenuItemMetric.Click
         End If
 
         If int32CurrentMode = int32constModeReactionTime Then
-            subDisplayDistances(CDec(textboxSpeed.Text), CDec(textboxTotalTime.Text))
+            subDisplayDistances(CDec(textboxSpeed.Text), CDec(Val(textboxTotalTime.Text)))
         Else
             subDisplayDistances(CDec(textboxSpeed.Text), decimalPerceptionTime)
         End If
@@ -926,7 +926,7 @@ Handles MenuItemMetric.Click
 
         DecSpeed = CDec(textboxSpeed.Text)
         If int32CurrentMode = int32constModeReactionTime Then
-            DecTotaltime = CDec(textboxTotalTime.Text)
+            DecTotaltime = CDec(Val(textboxTotalTime.Text))
         Else
             DecTotaltime = decimalPerceptionTime
         End If

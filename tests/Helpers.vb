@@ -12,6 +12,7 @@ Friend Module Helpers
         Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(RegistryKey, False)
         File.Delete(DataFile)
         Global.DIRT.My.MySettings.Default.Reload()
+        booleanCrash = False    ' as the next run leaves it after one that timed out
     End Sub
 
     ' A main form after its Load handler ran, as when DIRT starts.

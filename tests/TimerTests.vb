@@ -32,6 +32,23 @@ Public Class TimerTests
     End Sub
 
     <Fact>
+    Public Sub VisualRun_UnderACommaDecimalLocale_AveragesAndMeasuresTheTimesShown()
+        Dim saved = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Dim form = LoadedDIRT()
+            form.subClearRunTimes()
+            VisualRun(form, 1.2D, 0.3D)
+            Assert.Equal({1.2D, 0.3D, 1.5D}, {arrayAVG(0, 1), arrayAVG(0, 2), arrayAVG(0, 3)})
+
+            Raise(form.textboxSpeed, "OnClick", EventArgs.Empty)
+            Assert.Equal(132D, CDec(form.textboxDistanceTraveled.Text))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = saved
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PerceptionModes_MenuItemsSwitchTheMode_AndRunsAverageThePerceptionTimes()
         Dim form = LoadedDIRT()
 
@@ -75,6 +92,36 @@ Public Class TimerTests
         Raise(form.textboxSpeed, "OnClick", EventArgs.Empty)
         Assert.Equal("feet.", form.labelMeasurementSystem.Text)
         Assert.Equal(184.8D, Math.Round(CDec(form.textboxDistanceTraveled.Text), 3))
+
+        ' Back to the visual mode before Start: the total time still shows N/A.
+        form.PerceptionTimerOnlyToolStripMenuItem.PerformClick()
+        Raise(form.textboxSpeed, "OnClick", EventArgs.Empty)
+        form.MenuItemMetric.PerformClick()
+        Assert.Equal(0D, CDec(form.textboxDistanceTraveled.Text))
+    End Sub
+
+    <Fact>
+    Public Sub PerceptionTimeout_ShowsTheTenSecondsMark_AndAddsNothingToTheAverage()
+        Global.DIRT.My.MySettings.Default.savedCurrentMode = int32constModePerceptionTimeOnly
+        Dim form = LoadedDIRT()
+        form.subClearPerceptionTimes()
+        decimalPerceptionTime = 1.1D
+        CallPrivate(form, "subDisplayPerceptionTimesOnly")
+
+        ' Shift held on past the red light, as by a driver who does not react.
+        booleanModeChanged = False
+        Process.Start("xdotool", "keydown shift").WaitForExit()
+        Try
+            form.subPerceptionTime()
+        Finally
+            Process.Start("xdotool", "keyup shift").WaitForExit()
+        End Try
+        CallPrivate(form, "subDisplayPerceptionTimesOnly")
+
+        Assert.True(OwnVisible(form.textboxTimeNotRecorded))
+        Assert.Equal("9.999", form.textboxPerceptionTime.Text)
+        Assert.Equal(1.1D, CDec(form.textboxPerceptionTime3.Text))
+        Assert.Equal(0D, arrayAVG(2, 1))
     End Sub
 
     <Fact>
