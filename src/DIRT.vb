@@ -1054,14 +1054,15 @@ Handles MenuItemMetric.Click
         Dim printTime As String
         Dim ptime As String
         Dim rtime As String
+        Dim ttime As String
 
 
 
         printRows = DGV.RowCount - 1
         If printRows > 0 Then
             stringWholePage = stringPrintHeader & "DIRT report for " & stringLicensee & " on " & CDate(DateTime.Now).ToString("MMM d, yyyy HH:mm tt") & Environment.NewLine & Environment.NewLine
-            stringWholePage &= "TAG      Date        Time     PTime   RTime   TTime" & Environment.NewLine
-            stringWholePage &= "---   ----------   --------   -----   -----   -----" & Environment.NewLine
+            stringWholePage &= "TAG   Mode                   Date        Time     PTime   RTime   TTime" & Environment.NewLine
+            stringWholePage &= "---   -----------------   ----------   --------   -----   -----   -----" & Environment.NewLine
 
             Dim spc1 As String
             Dim spc2 As String
@@ -1073,19 +1074,20 @@ Handles MenuItemMetric.Click
             For n As Integer = 0 To printRows - 1
 
                 tag = DGV.Rows(n).Cells(0).Value.ToString & spc1
-                mode = DGV.Rows(n).Cells(1).Value.ToString & spc1
+                mode = DGV.Rows(n).Cells(1).Value.ToString.PadRight(17) & spc1
                 printDate = DGV.Rows(n).Cells(2).Value.ToString & spc1
                 printTime = DGV.Rows(n).Cells(3).Value.ToString & spc1
                 If booleanPerceptionTimerOnly And _
                     DGV.Rows(n).Cells(4).Value = 0 Then
                     ptime = "N/A" & spc2
-                    rtime = "N/A"
+                    rtime = "N/A" & spc2
                 Else
                     ptime = DGV.Rows(n).Cells(4).Value.ToString & spc1
-                    rtime = DGV.Rows(n).Cells(5).Value.ToString
+                    rtime = DGV.Rows(n).Cells(5).Value.ToString & spc1
                 End If
+                ttime = DGV.Rows(n).Cells(6).Value.ToString
 
-                stringWholePage &= tag & mode & printDate & printTime & ptime & rtime & Environment.NewLine
+                stringWholePage &= tag & mode & printDate & printTime & ptime & rtime & ttime & Environment.NewLine
 
             Next n
 

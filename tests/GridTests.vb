@@ -101,8 +101,8 @@ Public Class GridTests
             Raise(form.buttonPrint, "OnClick", EventArgs.Empty)
         End Using
 
-        Assert.Contains("AM1   Visual Reaction   12/01/2026   09:15:00   1.200   0.300" & Environment.NewLine, stringWholePage)
-        Assert.Contains("PM1   Visual Reaction   12/01/2026   14:30:00   1.200   0.300" & Environment.NewLine, stringWholePage)
+        Assert.Contains("AM1   Visual Reaction     12/01/2026   09:15:00   1.200   0.300   1.500" & Environment.NewLine, stringWholePage)
+        Assert.Contains("PM1   Visual Reaction     12/01/2026   14:30:00   1.200   0.300   1.500" & Environment.NewLine, stringWholePage)
     End Sub
 
 End Class
