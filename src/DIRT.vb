@@ -261,6 +261,8 @@ Handles ExitToolStripMenuItem.Click
         MyRect = New Rectangle(X, Y, W, H)
         MySolidBrush = New SolidBrush(BC)
         MyGraphics.FillEllipse(MySolidBrush, MyRect)
+        MySolidBrush.Dispose()
+        MyGraphics.Dispose()
 
     End Sub
     Public Function DIRTrandomNumber(n As Integer) As Integer
@@ -398,7 +400,7 @@ Handles ExitToolStripMenuItem.Click
         Next
         int32RandomDelay = 0
 
-        Do While GetAsyncKeyState(Keys.Space) > 0
+        Do While GetAsyncKeyState(Keys.Space) <> 0
             Application.DoEvents()
         Loop
 
@@ -527,7 +529,7 @@ Handles ExitToolStripMenuItem.Click
         Next
         int32RandomDelay = 0
 
-        Do While GetAsyncKeyState(Keys.Space) > 0
+        Do While GetAsyncKeyState(Keys.Space) <> 0
             Application.DoEvents()
         Loop
 

@@ -111,7 +111,7 @@ Module DIRTmodule
         ' The resource name is the assembly name, a dot, then fontName, e.g. "DIRT.x.ttf". An
         ' unmatched name returns Nothing and the next line throws.
         Dim fontStream As Stream = currentAssembly.GetManifestResourceStream(assemblyName & "." & fontName)
-        Dim fontData(CInt(fontStream.Length)) As Byte
+        Dim fontData(CInt(fontStream.Length) - 1) As Byte
 
         fontStream.Read(fontData, 0, Int(CInt(fontStream.Length)))
 
@@ -125,7 +125,8 @@ Module DIRTmodule
         ' pass the font to the system
         AddFontMemResourceEx(fontPtr, fontData.Length, 0, numFonts)
 
-        Marshal.FreeHGlobal(fontPtr)
+        ' fontPtr is not freed: the collection reads the font from it for as long as the
+        ' returned family is used.
 
         Return fonts.Families(0)
 

@@ -40,6 +40,7 @@ Partial Public Class DIRTquickStart
         ' dialog returns.
         Me.buttonCloseQSH.Visible = False
         Me.buttonPrintQSH.Visible = False
+        Me.Refresh()
         Dim gph As System.Drawing.Graphics
         Dim hdc_dest As IntPtr
         Dim hdc_src As IntPtr
@@ -59,6 +60,7 @@ Partial Public Class DIRTquickStart
         ' rectangle stays blank.
         BitBlt(hdc_src, 0, 0, Me.ClientRectangle.Width, Me.ClientRectangle.Height, hdc_dest, 0, 0, &HCC0020)
         '
+        If Print_Image IsNot Nothing Then Print_Image.Dispose()
         Print_Image = CType(memBMP.Clone, Image)
         ' memBMP is cloned into Print_Image above because it is disposed below, and PrintPage
         ' draws the clone later. Each HDC is released before its Graphics is disposed.
