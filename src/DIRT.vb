@@ -282,7 +282,7 @@ Handles ExitToolStripMenuItem.Click
         End If
 
         If booleanYellowLightOn Then
-            subDIRTpaintLight(colorYellowOff, 132, 127, 64, 64)
+            subDIRTpaintLight(colorYellowOff, int32yellowLightX, int32yellowLightY, int32yellowLightW, int32yellowLightH)
             booleanYellowLightOn = False
         End If
         subStart()
@@ -327,7 +327,7 @@ Handles ExitToolStripMenuItem.Click
                         subReactionTime()
                     End If
                     subDisplayAllTimes()
-                    subDIRTpaintLight(colorYellowOff, 132, 127, 64, 64)
+                    subDIRTpaintLight(colorYellowOff, int32yellowLightX, int32yellowLightY, int32yellowLightW, int32yellowLightH)
                 End While
             Case 2 'visual only perception time
                 subClearPerceptionTimes()
@@ -356,7 +356,7 @@ Handles ExitToolStripMenuItem.Click
                     End If
 
                     subDisplayPerceptionTimesOnly()
-                    subDIRTpaintLight(colorYellowOff, 132, 127, 64, 64)
+                    subDIRTpaintLight(colorYellowOff, int32yellowLightX, int32yellowLightY, int32yellowLightW, int32yellowLightH)
                 End While
             Case 3 'audio perception only
                 subClearPerceptionTimes()
@@ -389,8 +389,8 @@ Handles ExitToolStripMenuItem.Click
     End Sub
     Public Sub subPerceptionTime()
 
-        subDIRTpaintLight(colorGreenOn, 132, 218, 64, 64)
-        subDIRTpaintLight(colorRedOff, 132, 38, 64, 64)
+        subDIRTpaintLight(colorGreenOn, int32greenLightX, int32greenLightY, int32greenLightW, int32greenLightH)
+        subDIRTpaintLight(colorRedOff, int32redLightX, int32redLightY, int32redLightW, int32redLightH)
         subTimesNotRecordedOff()
         int32RandomDelay = DIRTrandomNumber(9)
 
@@ -404,8 +404,8 @@ Handles ExitToolStripMenuItem.Click
             Application.DoEvents()
         Loop
 
-        subDIRTpaintLight(colorGreenOff, 132, 218, 64, 64)
-        subDIRTpaintLight(colorRedOn, 132, 38, 64, 64)
+        subDIRTpaintLight(colorGreenOff, int32greenLightX, int32greenLightY, int32greenLightW, int32greenLightH)
+        subDIRTpaintLight(colorRedOn, int32redLightX, int32redLightY, int32redLightW, int32redLightH)
         Dim StartTime As Integer
         StartTime = My.Computer.Clock.TickCount
         DIRTstopWatch.Start()
@@ -443,7 +443,7 @@ Handles ExitToolStripMenuItem.Click
         End If
 
 
-        subDIRTpaintLight(colorRedOff, 132, 38, 64, 64)
+        subDIRTpaintLight(colorRedOff, int32redLightX, int32redLightY, int32redLightW, int32redLightH)
         textboxPerceptionTime.Text = decimalPerceptionTime.ToString("0.000", CultureInfo.InvariantCulture)
         textboxPerceptionTime.Refresh()
 
@@ -518,7 +518,7 @@ Handles ExitToolStripMenuItem.Click
 
     End Sub
     Public Sub subAudioPerceptionTime()
-        subDIRTpaintLight(colorYellowOn, 132, 127, 64, 64)
+        subDIRTpaintLight(colorYellowOn, int32yellowLightX, int32yellowLightY, int32yellowLightW, int32yellowLightH)
 
         subTimesNotRecordedOff()
         int32RandomDelay = DIRTrandomNumber(9)
@@ -533,7 +533,7 @@ Handles ExitToolStripMenuItem.Click
             Application.DoEvents()
         Loop
 
-        subDIRTpaintLight(colorYellowOn, 132, 127, 64, 64)
+        subDIRTpaintLight(colorYellowOn, int32yellowLightX, int32yellowLightY, int32yellowLightW, int32yellowLightH)
 
         Dim StartTime As Integer = My.Computer.Clock.TickCount
         My.Computer.Audio.Play(My.Resources.PopSound20,
@@ -559,7 +559,7 @@ Handles ExitToolStripMenuItem.Click
         Loop
         DIRTstopWatch.Stop()
         decimalPerceptionTime = (DIRTstopWatch.ElapsedMilliseconds / 1000)
-        subDIRTpaintLight(colorYellowOff, 132, 127, 64, 64)
+        subDIRTpaintLight(colorYellowOff, int32yellowLightX, int32yellowLightY, int32yellowLightW, int32yellowLightH)
 
     End Sub
     Public Sub subDisplayAllTimes()
@@ -577,7 +577,7 @@ Handles ExitToolStripMenuItem.Click
         End If
 
 
-        subDIRTpaintLight(colorRedOff, 132, 38, 64, 64)
+        subDIRTpaintLight(colorRedOff, int32redLightX, int32redLightY, int32redLightW, int32redLightH)
         decimalTotalTime = decimalPerceptionTime + decimalReactionTime
         textboxPerceptionTime.Text = decimalPerceptionTime.ToString("0.000", CultureInfo.InvariantCulture)
         textboxPerceptionTime.Refresh()
@@ -717,7 +717,7 @@ Handles toolstripMenuSounds.Click
 
     Private Sub DIRT_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         If booleanYellowLightOn Then
-            subDIRTpaintLight(colorYellowOn, 132, 127, 64, 64)
+            subDIRTpaintLight(colorYellowOn, int32yellowLightX, int32yellowLightY, int32yellowLightW, int32yellowLightH)
         End If
     End Sub
 
@@ -765,14 +765,14 @@ Handles toolstripMenuSounds.Click
     Private Sub ToolStripMenuQuickStart_Click(sender As System.Object, e As EventArgs) Handles ToolStripMenuQuickStart.Click
         DIRTquickStart.ShowDialog()
         If booleanYellowLightOn Then
-            subDIRTpaintLight(colorYellowOn, 132, 127, 64, 64)
+            subDIRTpaintLight(colorYellowOn, int32yellowLightX, int32yellowLightY, int32yellowLightW, int32yellowLightH)
         End If
     End Sub
 
     Private Sub DIRT_Shown(sender As System.Object, e As System.EventArgs) Handles MyBase.Shown
-        subDIRTpaintLight(colorYellowOn, 132, 127, 64, 64)
+        subDIRTpaintLight(colorYellowOn, int32yellowLightX, int32yellowLightY, int32yellowLightW, int32yellowLightH)
         If Not booleanLicensed Then
-            subDIRTpaintLight(colorYellowOn, 132, 127, 64, 64)
+            subDIRTpaintLight(colorYellowOn, int32yellowLightX, int32yellowLightY, int32yellowLightW, int32yellowLightH)
             booleanYellowLightOn = True
 
             DIRTquickStart.ShowDialog()
