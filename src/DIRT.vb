@@ -87,21 +87,21 @@ Public Class DIRT
         int32CurrentMode = My.Settings.savedCurrentMode
 
         Select Case int32CurrentMode
-            Case 1
+            Case int32constModeReactionTime
                 PerceptionTimerOnlyToolStripMenuItem.Checked = False
                 AudioTimerToolStripMenuItem.Checked = False
                 textboxReactionTime.Text = "0.0"
                 textboxReactionTime3.Text = "0.0"
                 textboxTotalTime.Text = "0.0"
                 textboxTotalTime3.Text = "0.0"
-            Case 2
+            Case int32constModePerceptionTimeOnly
                 PerceptionTimerOnlyToolStripMenuItem.Checked = True
                 AudioTimerToolStripMenuItem.Checked = False
                 textboxReactionTime.Text = "N/A"
                 textboxReactionTime3.Text = "N/A"
                 textboxTotalTime.Text = "N/A"
                 textboxTotalTime3.Text = "N/A"
-            Case 3
+            Case int32constModeAudio
                 PerceptionTimerOnlyToolStripMenuItem.Checked = False
                 AudioTimerToolStripMenuItem.Checked = True
                 textboxReactionTime.Text = "N/A"
@@ -297,7 +297,7 @@ Handles ExitToolStripMenuItem.Click
         booleanModeChanged = False
 
         Select Case int32CurrentMode
-            Case 1 'visual all times
+            Case int32constModeReactionTime 'visual all times
                 subClearRunTimes()
                 subClearColumn1()
                 labelPerceptionTime.Text = "Red Light Perception"
@@ -329,7 +329,7 @@ Handles ExitToolStripMenuItem.Click
                     subDisplayAllTimes()
                     subDIRTpaintLight(colorYellowOff, int32yellowLightX, int32yellowLightY, int32yellowLightW, int32yellowLightH)
                 End While
-            Case 2 'visual only perception time
+            Case int32constModePerceptionTimeOnly 'visual only perception time
                 subClearPerceptionTimes()
                 labelPerceptionTime.Text = "Red Light Perception"
                 textboxReactionTime.Text = "N/A"
@@ -358,7 +358,7 @@ Handles ExitToolStripMenuItem.Click
                     subDisplayPerceptionTimesOnly()
                     subDIRTpaintLight(colorYellowOff, int32yellowLightX, int32yellowLightY, int32yellowLightW, int32yellowLightH)
                 End While
-            Case 3 'audio perception only
+            Case int32constModeAudio 'audio perception only
                 subClearPerceptionTimes()
                 labelPerceptionTime.Text = "Audio Perception"
                 textboxReactionTime.Text = "N/A"
@@ -645,12 +645,12 @@ Handles PerceptionTimerOnlyToolStripMenuItem.Click
         If PerceptionTimerOnlyToolStripMenuItem.Checked = True Then
             PerceptionTimerOnlyToolStripMenuItem.Checked = False
             booleanPerceptionTimerOnly = False
-            int32CurrentMode = 1
+            int32CurrentMode = int32constModeReactionTime
         Else
             PerceptionTimerOnlyToolStripMenuItem.Checked = True
             AudioTimerToolStripMenuItem.Checked = False
             booleanPerceptionTimerOnly = True
-            int32CurrentMode = 2
+            int32CurrentMode = int32constModePerceptionTimeOnly
         End If
         booleanModeChanged = True
 
@@ -662,12 +662,12 @@ Handles AudioTimerToolStripMenuItem.Click
         If AudioTimerToolStripMenuItem.Checked = True Then
             AudioTimerToolStripMenuItem.Checked = False
             booleanPerceptionTimerOnly = False
-            int32CurrentMode = 1
+            int32CurrentMode = int32constModeReactionTime
         Else
             AudioTimerToolStripMenuItem.Checked = True
             PerceptionTimerOnlyToolStripMenuItem.Checked = False
             booleanPerceptionTimerOnly = True
-            int32CurrentMode = 3
+            int32CurrentMode = int32constModeAudio
         End If
         booleanModeChanged = True
 
@@ -990,12 +990,12 @@ Handles MenuItemMetric.Click
 
             DGV.Rows(rowIndex).Cells(0).Value = textboxTAG.Text.Trim.PadRight(3)
             Select Case int32CurrentMode
-                Case 1
+                Case int32constModeReactionTime
                     stringCurrentMode = "Visual Reaction"
-                Case 2
+                Case int32constModePerceptionTimeOnly
                     stringCurrentMode = "Visual Perception"
                     arrayAVG(0, 3) = arrayAVG(0, 1)
-                Case 3
+                Case int32constModeAudio
                     stringCurrentMode = "Audio Perception"
                     arrayAVG(0, 3) = arrayAVG(0, 1)
             End Select
