@@ -32,7 +32,7 @@ Public Class DIRT
 
         textboxSpeed.Font = MyBMBfont
 
-        stringCurrentMonth3chars = CDate(DateTime.Now).ToString("MMMM").Substring(0, 3).ToUpper
+        stringCurrentMonth3chars = DateTime.Now.ToString("MMMM").Substring(0, 3).ToUpper
         stringCurrentYear = DateTime.Today.Year.ToString
         Dim currentBytes As Integer
         Dim position1 As Integer
@@ -417,7 +417,7 @@ Handles ExitToolStripMenuItem.Click
 
             If My.Computer.Clock.TickCount - StartTime > 9999 Then
                 DIRTstopWatch.Stop()
-                decimalPerceptionTime = CDec(9.999)
+                decimalPerceptionTime = 9.999D
 
                 subTimesNotRecordedOn()
 
@@ -451,7 +451,7 @@ Handles ExitToolStripMenuItem.Click
 
         subDisplayDistances(CDec(textboxSpeed.Text), decimalPerceptionTime)
 
-        If CDbl(decimalPerceptionTime) > 0.009 And CDbl(decimalPerceptionTime) < 9.999 Then
+        If decimalPerceptionTime > 0.009 And decimalPerceptionTime < 9.999 Then
             If decimalAVGcounter < 3 And Not booleanCrash Then
                 decimalAVGcounter = decimalAVGcounter + 1
             End If
@@ -506,7 +506,7 @@ Handles ExitToolStripMenuItem.Click
 
             If My.Computer.Clock.TickCount - StartTime > 9999 Then
                 DIRTstopWatch.Stop()
-                decimalReactionTime = CDec(9.999)
+                decimalReactionTime = 9.999D
                 subTimesNotRecordedOn()
                 Exit Sub
 
@@ -549,7 +549,7 @@ Handles ExitToolStripMenuItem.Click
 
             If My.Computer.Clock.TickCount - StartTime > 9999 Then
                 DIRTstopWatch.Stop()
-                decimalPerceptionTime = CDec(9.999)
+                decimalPerceptionTime = 9.999D
 
                 subTimesNotRecordedOn()
 
@@ -592,10 +592,10 @@ Handles ExitToolStripMenuItem.Click
 
         subDisplayDistances(CDec(textboxSpeed.Text), decimalTotalTime)
 
-        If CDbl(decimalReactionTime) > 0.009 And _
-            CDbl(decimalPerceptionTime) > 0.009 And _
-            CDbl(decimalReactionTime) < 9.999 And _
-            CDbl(decimalPerceptionTime) < 9.999 Then
+        If decimalReactionTime > 0.009 And _
+            decimalPerceptionTime > 0.009 And _
+            decimalReactionTime < 9.999 And _
+            decimalPerceptionTime < 9.999 Then
             If decimalAVGcounter < 3 And Not booleanCrash Then
                 decimalAVGcounter = decimalAVGcounter + 1
             End If
@@ -791,8 +791,8 @@ Handles toolstripMenuSounds.Click
         Dim tmpTarget As String
         Dim tmpTargetLVI As String
 
-        tmpTarget = Path.GetTempPath.ToString
-        tmpTargetLVI = Path.GetTempPath.ToString
+        tmpTarget = Path.GetTempPath
+        tmpTargetLVI = Path.GetTempPath
 
         Me.Refresh()
         Me.Cursor = Cursors.WaitCursor
@@ -1001,10 +1001,10 @@ Handles MenuItemMetric.Click
             End Select
             DGV.Rows(rowIndex).Cells(1).Value = stringCurrentMode
 
-            DGV.Rows(rowIndex).Cells(2).Value = CDate(DateTime.Now).ToString("MM/dd/yyyy")
-            DGV.Rows(rowIndex).Cells(3).Value = CDate(DateTime.Now).ToString("HH:mm:ss")
+            DGV.Rows(rowIndex).Cells(2).Value = DateTime.Now.ToString("MM/dd/yyyy")
+            DGV.Rows(rowIndex).Cells(3).Value = DateTime.Now.ToString("HH:mm:ss")
             Dim MyHour As Integer
-            MyHour = CInt(CDate(DateTime.Now).ToString("HH:mm:ss").Substring(0, 2))
+            MyHour = CInt(DateTime.Now.ToString("HH:mm:ss").Substring(0, 2))
 
             If booleanGridHighlighting Then
                 If MyHour >= 12 Then
@@ -1037,11 +1037,11 @@ Handles MenuItemMetric.Click
         Dim j As Integer
         For i = 0 To 3
             For j = 0 To 3
-                arrayAVG(i, j) = CDec(0)
+                arrayAVG(i, j) = 0
 
             Next
         Next
-        decimalAVGcounter = CDec(0)
+        decimalAVGcounter = 0
         booleanAverageReady = False
         labelThreeAveraged.BackColor = Color.Red
         buttonSaveAveragesToGrid.Enabled = False
@@ -1062,7 +1062,7 @@ Handles MenuItemMetric.Click
 
         printRows = DGV.RowCount - 1
         If printRows > 0 Then
-            stringWholePage = stringPrintHeader & "DIRT report for " & stringLicensee & " on " & CDate(DateTime.Now).ToString("MMM d, yyyy HH:mm tt") & Environment.NewLine & Environment.NewLine
+            stringWholePage = stringPrintHeader & "DIRT report for " & stringLicensee & " on " & DateTime.Now.ToString("MMM d, yyyy HH:mm tt") & Environment.NewLine & Environment.NewLine
             stringWholePage &= "TAG   Mode                   Date        Time     PTime   RTime   TTime" & Environment.NewLine
             stringWholePage &= "---   -----------------   ----------   --------   -----   -----   -----" & Environment.NewLine
 

@@ -107,13 +107,13 @@ Module DIRTmodule
     Public Function GetFont(ByVal fontName As String) As FontFamily
         Dim fonts As New System.Drawing.Text.PrivateFontCollection
         Dim currentAssembly As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
-        Dim assemblyName As String = currentAssembly.GetName().Name.ToString()
+        Dim assemblyName As String = currentAssembly.GetName().Name
         ' The resource name is the assembly name, a dot, then fontName, e.g. "DIRT.x.ttf". An
         ' unmatched name returns Nothing and the next line throws.
         Dim fontStream As Stream = currentAssembly.GetManifestResourceStream(assemblyName & "." & fontName)
         Dim fontData(CInt(fontStream.Length) - 1) As Byte
 
-        fontStream.Read(fontData, 0, Int(CInt(fontStream.Length)))
+        fontStream.Read(fontData, 0, CInt(fontStream.Length))
 
         Dim fontPtr As IntPtr = Marshal.AllocHGlobal(Marshal.SizeOf(GetType(Byte)) * fontData.Length)
         Marshal.Copy(fontData, 0, fontPtr, fontData.Length)
