@@ -290,9 +290,7 @@ Handles ExitToolStripMenuItem.Click
 
     Private Sub subStart()
 
-        Dim objProcess As Process
-        objProcess = Process.GetCurrentProcess()
-        objProcess.PriorityClass = ProcessPriorityClass.AboveNormal
+        Process.GetCurrentProcess().PriorityClass = ProcessPriorityClass.AboveNormal
 
         booleanModeChanged = False
 
@@ -789,15 +787,13 @@ Handles toolstripMenuSounds.Click
     Private Sub CheckForUpdatesToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles CheckForUpdatesToolStripMenuItem.Click
 
         Dim tmpTarget As String
-        Dim tmpTargetLVI As String
 
         tmpTarget = Path.GetTempPath
-        tmpTargetLVI = Path.GetTempPath
 
         Me.Refresh()
         Me.Cursor = Cursors.WaitCursor
 
-        subCheckForNewVersion(stringDIRTcurrentVersion, stringDIRTsetupURL, stringDIRTversionInfoURL, tmpTargetLVI & "LVI.txt", tmpTarget)
+        subCheckForNewVersion(stringDIRTcurrentVersion, stringDIRTsetupURL, stringDIRTversionInfoURL, tmpTarget & "LVI.txt", tmpTarget)
 
         Me.Cursor = Cursors.Default
 
@@ -1199,16 +1195,13 @@ Handles MenuItemMetric.Click
         ByVal e As System.Windows.Forms.KeyPressEventArgs) _
         Handles textboxTAG.KeyPress
 
-        Dim tmpstring As String
-
         Select Case e.KeyChar
             Case "0"c To "9"c, "A"c To "Z"c, ChrW(Keys.Back)
                 'Let it process
                 e.Handled = False
             Case "a"c To "z"c
                 'Change the case of the letter.
-                tmpstring = e.KeyChar
-                e.KeyChar = tmpstring.ToUpper()
+                e.KeyChar = Char.ToUpper(e.KeyChar)
 
                 'Then let it be processed.
                 e.Handled = False
