@@ -1,7 +1,7 @@
 Partial Public Class DIRTquickStart
 
     '- Closes the DIRTquickStart Form.
-    Private Sub buttonOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonCloseQSH.Click
+    Private Sub buttonCloseQSH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonCloseQSH.Click
         ' Setting DialogResult closes the form when it is shown modally. With ControlBox off, this
         ' button is the only way out.
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
@@ -42,8 +42,8 @@ Partial Public Class DIRTquickStart
         Me.buttonPrintQSH.Visible = False
         Me.Refresh()
         Dim gph As System.Drawing.Graphics
-        Dim hdc_dest As IntPtr
         Dim hdc_src As IntPtr
+        Dim hdc_dest As IntPtr
         Dim memBMP As Bitmap
         Dim memGph As Graphics
         ' ** code to print image as shown on form
@@ -53,19 +53,19 @@ Partial Public Class DIRTquickStart
         gph = Me.CreateGraphics()
         memBMP = New Bitmap(Me.Width, Me.Height, gph)
         memGph = Graphics.FromImage(memBMP)
-        hdc_dest = gph.GetHdc
-        hdc_src = memGph.GetHdc
+        hdc_src = gph.GetHdc
+        hdc_dest = memGph.GetHdc
         ' Copies the client area from the form's device context into the bitmap. &HCC0020 is the
         ' SRCCOPY raster operation. The bitmap is window-sized, so anything past the client
         ' rectangle stays blank.
-        BitBlt(hdc_src, 0, 0, Me.ClientRectangle.Width, Me.ClientRectangle.Height, hdc_dest, 0, 0, &HCC0020)
+        BitBlt(hdc_dest, 0, 0, Me.ClientRectangle.Width, Me.ClientRectangle.Height, hdc_src, 0, 0, &HCC0020)
         '
         If Print_Image IsNot Nothing Then Print_Image.Dispose()
         Print_Image = CType(memBMP.Clone, Image)
         ' memBMP is cloned into Print_Image above because it is disposed below, and PrintPage
         ' draws the clone later. Each HDC is released before its Graphics is disposed.
-        gph.ReleaseHdc(hdc_dest)
-        memGph.ReleaseHdc(hdc_src)
+        gph.ReleaseHdc(hdc_src)
+        memGph.ReleaseHdc(hdc_dest)
         gph.Dispose()
         memGph.Dispose()
         memBMP.Dispose()
@@ -76,8 +76,8 @@ Partial Public Class DIRTquickStart
         ' in PrintPage starts at the top-left margin, not the paper edge.
         Me.prntDoc.DefaultPageSettings.Landscape = True
         Me.prntDoc.OriginAtMargins = True
-        Dim saveResult As DialogResult = MyPrintDialog.ShowDialog()
-        If (saveResult = Windows.Forms.DialogResult.OK) Then
+        Dim printResult As DialogResult = MyPrintDialog.ShowDialog()
+        If (printResult = Windows.Forms.DialogResult.OK) Then
             Me.prntDoc.Print()
         End If
         Me.buttonCloseQSH.Visible = True
