@@ -18,19 +18,19 @@ Public Class DIRT
     Public Sub DIRT_Load(sender As System.Object, _
     e As System.EventArgs) Handles MyBase.Load
 
-        Dim MyBMBfont As Font
-        MyBMBfont = FontFromByteArray(My.Resources.dotmatrix, 24, FontStyle.Bold)
+        Dim dotMatrixFont As Font
+        dotMatrixFont = FontFromByteArray(My.Resources.dotmatrix, 24, FontStyle.Bold)
 
-        textboxPerceptionTime.Font = MyBMBfont
-        textboxReactionTime.Font = MyBMBfont
-        textboxTotalTime.Font = MyBMBfont
-        textboxDistanceTraveled.Font = MyBMBfont
+        textboxPerceptionTime.Font = dotMatrixFont
+        textboxReactionTime.Font = dotMatrixFont
+        textboxTotalTime.Font = dotMatrixFont
+        textboxDistanceTraveled.Font = dotMatrixFont
 
-        textboxPerceptionTime3.Font = MyBMBfont
-        textboxReactionTime3.Font = MyBMBfont
-        textboxTotalTime3.Font = MyBMBfont
+        textboxPerceptionTime3.Font = dotMatrixFont
+        textboxReactionTime3.Font = dotMatrixFont
+        textboxTotalTime3.Font = dotMatrixFont
 
-        textboxSpeed.Font = MyBMBfont
+        textboxSpeed.Font = dotMatrixFont
 
         stringCurrentMonth3chars = DateTime.Now.ToString("MMMM").Substring(0, 3).ToUpper
         stringCurrentYear = DateTime.Today.Year.ToString
@@ -200,26 +200,26 @@ Public Class DIRT
     Private Sub buttonExit_Click(sender As System.Object, _
     e As System.EventArgs) Handles buttonExit.Click
 
-        Dim IDLCLmessage As String = ""
-        Dim IDLCLbutton As DialogResult
-        Dim IDLCLwindowTitle As String = ""
+        Dim registerMessage As String = ""
+        Dim registerAnswer As DialogResult
+        Dim registerWindowTitle As String = ""
 
         'Checking to see if it's licensed
         If Not booleanLicensed Then  'The user is unlicensed.
 
-            IDLCLmessage = "Would you like to register DIRT now?" & Environment.NewLine & Environment.NewLine & _
+            registerMessage = "Would you like to register DIRT now?" & Environment.NewLine & Environment.NewLine & _
             "Registering will make DIRT fully functional and you will have:" & Environment.NewLine & Environment.NewLine & _
             "  - QuickStart help only on demand" & Environment.NewLine & _
             "  - FREE updates for life" & Environment.NewLine & _
             "  - Save up to " & int32constMaxRecordsRegistered.ToString & " averages instead of " & int32constMaxRecordsUnRegistered.ToString & Environment.NewLine & Environment.NewLine
 
-            IDLCLwindowTitle = "Would you like to Register DIRT now?"
+            registerWindowTitle = "Would you like to Register DIRT now?"
 
-            IDLCLbutton = MessageBox.Show(IDLCLmessage, _
-                                          IDLCLwindowTitle, MessageBoxButtons.YesNo, _
+            registerAnswer = MessageBox.Show(registerMessage, _
+                                          registerWindowTitle, MessageBoxButtons.YesNo, _
                                           MessageBoxIcon.Question, _
                                           MessageBoxDefaultButton.Button1)
-            If IDLCLbutton = DialogResult.Yes Then
+            If registerAnswer = DialogResult.Yes Then
 
                 Try
                     Me.Cursor = Cursors.AppStarting
@@ -918,7 +918,7 @@ Handles MenuItemMetric.Click
         End If
     End Sub
 
-    Private Sub textboxSpeed_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles textboxSpeed.Click
+    Private Sub textboxSpeed_Click(sender As System.Object, e As System.EventArgs) Handles textboxSpeed.Click
         Dim DecSpeed As Decimal
         Dim DecTotaltime As Decimal
 

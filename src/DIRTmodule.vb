@@ -133,15 +133,15 @@ Module DIRTmodule
     End Function
 
     ''' <summary>
-    ''' Types strST one character every 25 ms, so a 40-character line takes at least one second.
+    ''' Types lineText one character every 25 ms, so a 40-character line takes at least one second.
     ''' DoEvents runs other UI events in the middle of the loop. An empty string appends nothing,
     ''' not even a newline.
     ''' </summary>
-    Public Sub subDisplayLineSlowly(ByVal strST As String, ByVal align As String, ByVal fontsize As Integer)
+    Public Sub subDisplayLineSlowly(ByVal lineText As String, ByVal align As String, ByVal fontsize As Integer)
         Dim intC As Integer
 
         DIRTquickStart.richtextboxDisplayQSH.Refresh()
-        If strST <> "" Then
+        If lineText <> "" Then
             ' Only the exact lowercase values "center" and "left" change alignment; any other
             ' value keeps the current alignment.
             Select Case align
@@ -151,11 +151,11 @@ Module DIRTmodule
                     DIRTquickStart.richtextboxDisplayQSH.SelectionAlignment = HorizontalAlignment.Left
             End Select
 
-            For intC = 0 To strST.Length - 1 Step 1
+            For intC = 0 To lineText.Length - 1 Step 1
                 ' This is set before every append so each new character takes the bold Courier New
                 ' font.
                 DIRTquickStart.richtextboxDisplayQSH.SelectionFont = New Font("Courier New", fontsize, FontStyle.Bold)
-                DIRTquickStart.richtextboxDisplayQSH.AppendText(strST.Substring(intC, 1))
+                DIRTquickStart.richtextboxDisplayQSH.AppendText(lineText.Substring(intC, 1))
                 DIRTquickStart.richtextboxDisplayQSH.Refresh()
                 Threading.Thread.Sleep(25)
                 System.Windows.Forms.Application.DoEvents()

@@ -22,7 +22,7 @@ Public Class HelpRichTextBox
     ''' exception and closes the form. A missing file only shows a message and leaves the form open
     ''' and empty.
     ''' </summary>
-    Private Sub HelpTextBox_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub HelpRichTextBox_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Fill the Help and Documentation text box with the text in the Help record.
         Try
