@@ -48,7 +48,7 @@ Partial Class DIRT
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.CheckForUpdatesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.AboutToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
@@ -90,7 +90,7 @@ Partial Class DIRT
         Me.textboxTAG = New System.Windows.Forms.TextBox()
         Me.labelTAG = New System.Windows.Forms.Label()
         Me.ColorDialog = New System.Windows.Forms.ColorDialog()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.buttonTimerProperties = New System.Windows.Forms.Button()
         Me.Button2 = New System.Windows.Forms.Button()
         Me.MenuStrip1.SuspendLayout()
         Me.StatusStrip1.SuspendLayout()
@@ -235,7 +235,7 @@ Partial Class DIRT
         '
         'HelpToolStripMenuItem
         '
-        Me.HelpToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HelpMenuItem, Me.ViewChangeLogToolStripMenuItem, Me.ToolStripMenuQuickStart, Me.ToolStripSeparator1, Me.CheckForUpdatesToolStripMenuItem, Me.ToolStripSeparator2, Me.ToolStripMenuItem1})
+        Me.HelpToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HelpMenuItem, Me.ViewChangeLogToolStripMenuItem, Me.ToolStripMenuQuickStart, Me.ToolStripSeparator1, Me.CheckForUpdatesToolStripMenuItem, Me.ToolStripSeparator2, Me.AboutToolStripMenuItem})
         Me.HelpToolStripMenuItem.Name = "HelpToolStripMenuItem"
         Me.HelpToolStripMenuItem.Size = New System.Drawing.Size(40, 20)
         Me.HelpToolStripMenuItem.Text = "Help"
@@ -274,11 +274,11 @@ Partial Class DIRT
         Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
         Me.ToolStripSeparator2.Size = New System.Drawing.Size(188, 6)
         '
-        'ToolStripMenuItem1
+        'AboutToolStripMenuItem
         '
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(191, 22)
-        Me.ToolStripMenuItem1.Text = "About"
+        Me.AboutToolStripMenuItem.Name = "AboutToolStripMenuItem"
+        Me.AboutToolStripMenuItem.Size = New System.Drawing.Size(191, 22)
+        Me.AboutToolStripMenuItem.Text = "About"
         '
         'FileToolStripMenuItem
         '
@@ -673,14 +673,14 @@ Partial Class DIRT
         Me.labelTAG.Text = "Tag"
         Me.labelTAG.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'Button1
+        'buttonTimerProperties
         '
-        Me.Button1.Location = New System.Drawing.Point(48, 48)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(24, 23)
-        Me.Button1.TabIndex = 33
-        Me.Button1.Text = "T"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.buttonTimerProperties.Location = New System.Drawing.Point(48, 48)
+        Me.buttonTimerProperties.Name = "buttonTimerProperties"
+        Me.buttonTimerProperties.Size = New System.Drawing.Size(24, 23)
+        Me.buttonTimerProperties.TabIndex = 33
+        Me.buttonTimerProperties.Text = "T"
+        Me.buttonTimerProperties.UseVisualStyleBackColor = True
         '
         'Button2
         '
@@ -698,7 +698,7 @@ Partial Class DIRT
         Me.BackColor = System.Drawing.Color.BlanchedAlmond
         Me.ClientSize = New System.Drawing.Size(725, 677)
         Me.Controls.Add(Me.Button2)
-        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.buttonTimerProperties)
         Me.Controls.Add(Me.labelTAG)
         Me.Controls.Add(Me.textboxTAG)
         Me.Controls.Add(Me.DGV)
@@ -772,7 +772,7 @@ Partial Class DIRT
     Friend WithEvents HelpMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ViewChangeLogToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CheckForUpdatesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
@@ -808,7 +808,7 @@ Partial Class DIRT
     Friend WithEvents ToolStripMenuHighlighting As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PerceptionTimerOnlyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ColorDialog As System.Windows.Forms.ColorDialog
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents buttonTimerProperties As System.Windows.Forms.Button
     Friend WithEvents Button2 As System.Windows.Forms.Button
     Friend WithEvents AudioTimerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DIRTid As System.Windows.Forms.DataGridViewTextBoxColumn

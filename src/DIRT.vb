@@ -780,7 +780,7 @@ Handles toolstripMenuSounds.Click
         End If
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem1.Click
+    Private Sub AboutToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles AboutToolStripMenuItem.Click
         DIRTabout.ShowDialog()
     End Sub
 
@@ -1226,7 +1226,7 @@ Handles MenuItemMetric.Click
         End If
 
     End Sub
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
+    Private Sub buttonTimerProperties_Click(sender As System.Object, e As System.EventArgs) Handles buttonTimerProperties.Click
 
         If Stopwatch.IsHighResolution Then
             Console.WriteLine("Operations timed using the system's high-resolution performance counter.")

@@ -29,7 +29,7 @@ Public Class HelpTests
         Dim saved = System.Console.Out
         System.Console.SetOut(console)
         Try
-            Raise(form.Button1, "OnClick", EventArgs.Empty)
+            Raise(form.buttonTimerProperties, "OnClick", EventArgs.Empty)
         Finally
             System.Console.SetOut(saved)
         End Try
